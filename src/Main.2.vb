@@ -280,7 +280,7 @@ Partial Public Class Main
             Application.SetSuspendState(PowerState.Hibernate, False, False)
         ElseIf cboEnd.SelectedIndex = 4 Then
             ' Index 4 closes the tool through the same path as the End button.
-            Call Endbtn_Click()
+            Call Endbtn_Click(sender, e)
         End If
     End Sub
 
