@@ -260,8 +260,12 @@ Partial Public Class Main
             lblMesRet.Text = "0"
             Dim objfromMsg As New fromMsg
             objfromMsg.Show(Me)
-            ' This blocks the calling thread for 60 seconds before the cancel flag is read.
-            System.Threading.Thread.Sleep(60000)
+            ' The 60-second wait processes the window's events, so キャンセル on the warning is seen.
+            Dim WaitEnd As DateTime = DateTime.Now.AddSeconds(60)
+            Do Until DateTime.Now >= WaitEnd Or lblMesRet.Text = "-1"
+                Application.DoEvents()
+                System.Threading.Thread.Sleep(100)
+            Loop
             If lblMesRet.Text = "-1" Then
                 Exit Sub
             End If

@@ -331,7 +331,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Only the first period's pickers are switched here.
     ''' </summary>
-    Private Sub CheckDate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckDate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckDate1.CheckedChanged
         If CheckDate1.Checked = True Then
             OpenDate1.Enabled = True
             CloseDate1.Enabled = True

@@ -265,9 +265,10 @@ Partial Public Class Main
         Dim mystartinfo As ProcessStartInfo
         Try
             mystartinfo = New ProcessStartInfo
-            ' The path and the option text are each quoted so spaces in them survive. MT4Folder1
-            ' must end with a backslash, since the file name is appended directly.
-            mystartinfo.FileName = """" & MT4Folder1 & "terminal.exe"" """ & MT4Option.Text & """"
+            ' The option text is quoted so spaces in it survive. MT4Folder1 must end with a
+            ' backslash, since the file name is appended directly.
+            mystartinfo.FileName = MT4Folder1 & "terminal.exe"
+            mystartinfo.Arguments = """" & MT4Option.Text & """"
             mystartinfo.UseShellExecute = False
             mystartinfo.CreateNoWindow = True
 
