@@ -68,10 +68,10 @@ Module Terminal
         html.AppendLine("</table>")
 
         html.AppendLine("<table>")
-        html.AppendLine(Row("総損益", "0.00"))
-        html.AppendLine(Row("プロフィットファクター", "0.00"))
-        html.AppendLine(Row("最大ドローダウン", "0.00"))
-        html.AppendLine(Row("総取引数", "0"))
+        html.AppendLine(Row("Total net profit", "0.00"))
+        html.AppendLine(Row("Profit factor", "0.00"))
+        html.AppendLine(Row("Maximal drawdown", "0.00"))
+        html.AppendLine(Row("Total trades", "0"))
         html.AppendLine("</table></body></html>")
 
         Directory.CreateDirectory(Path.GetDirectoryName(report))
