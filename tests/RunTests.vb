@@ -17,8 +17,13 @@ Public Class RunTests
         Return If(IO.File.Exists(file), IO.File.ReadAllLines(file), New String() {})
     End Function
 
-    Private Function OptionFile() As String
-        Return File.ReadAllText(Path.Combine(TesterFolder, "MT4BackTest.txt"))
+    ' The lines of a file that a started process writes, once it is there.
+    Private Function LinesOnceWritten(ByVal file As String) As String()
+        Dim waitEnd As Date = Now.AddSeconds(10)
+        Do Until IO.File.Exists(file) OrElse Now > waitEnd
+            Threading.Thread.Sleep(100)
+        Loop
+        Return Lines(file)
     End Function
 
     <Test>
@@ -51,7 +56,7 @@ Public Class RunTests
         m.CheckOptim1.Checked = True
         Run(Sub() m.StartBtn.PerformClick(), Answer(), Answer())
 
-        Assert.That(OptionFile, Does.Contain("TestOptimization=true").And.Contain("TestDateEnable=false").And.Contain("TestReport=tester\files\001_OptimizationReport_Sample_EURUSD_H1_0.htm"))
+        Assert.That(Lines(Path.Combine(TesterFolder, "MT4BackTest.txt")), Has.Member("TestOptimization=true").And.Member("TestDateEnable=false").And.Member("TestReport=tester\files\001_OptimizationReport_Sample_EURUSD_H1_0.htm"))
         Assert.That(Directory.GetFileSystemEntries(ResultsFolder).Select(Function(f) Path.GetFileName(f)), [Is].EquivalentTo({
             "001_OptimizationReport_Sample_EURUSD_H1_0.htm", "001_OptimizationReport_Sample_EURUSD_H1_0.gif"}))
     End Sub
@@ -114,11 +119,7 @@ Public Class RunTests
         Assert.IsFalse(File.Exists("shutdown.log"))
 
         Run(Sub() m.StartBtn.PerformClick(), Answer(), OnForm(Of WindowsApplication.fromMsg)(Sub(f) f.btnOK.PerformClick()))
-        Dim waitEnd As Date = Now.AddSeconds(10)
-        Do Until File.Exists("shutdown.log") OrElse Now > waitEnd
-            Threading.Thread.Sleep(100)
-        Loop
-        Assert.That(Lines("shutdown.log").Single, Does.EndWith("shutdown -s -f"))
+        Assert.That(LinesOnceWritten("shutdown.log").Single, Does.EndWith("shutdown -s -f"))
     End Sub
 
     <Test>
@@ -126,11 +127,7 @@ Public Class RunTests
         WriteIni(Ini())
         Dim m = OpenMain()
         m.ToolStripMenuItem1.PerformClick()
-        Dim waitEnd As Date = Now.AddSeconds(10)
-        Do Until File.Exists("terminal.log") OrElse Now > waitEnd
-            Threading.Thread.Sleep(100)
-        Loop
-        Assert.That(Lines("terminal.log"), [Is].EqualTo({"terminal /portable"}))
+        Assert.That(LinesOnceWritten("terminal.log"), [Is].EqualTo({"terminal /portable"}))
         Assert.That(Messages, [Is].Empty)
     End Sub
 
