@@ -42,7 +42,7 @@ Partial Class fromMsg
         Me.btnOK.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.btnOK.Location = New System.Drawing.Point(41, 78)
         Me.btnOK.Name = "btnOK"
-        Me.btnOK.Size = New System.Drawing.Size(130, 23)
+        Me.btnOK.Size = New System.Drawing.Size(130, 26)
         Me.btnOK.TabIndex = 1
         Me.btnOK.Text = "OK"
         Me.btnOK.UseVisualStyleBackColor = True
@@ -52,7 +52,7 @@ Partial Class fromMsg
         Me.btnCancel.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.btnCancel.Location = New System.Drawing.Point(202, 78)
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(130, 23)
+        Me.btnCancel.Size = New System.Drawing.Size(130, 26)
         Me.btnCancel.TabIndex = 2
         Me.btnCancel.Text = "キャンセル"
         Me.btnCancel.UseVisualStyleBackColor = True
