@@ -119,7 +119,8 @@ Public Class Dialog1
     End Sub
 
     Private Sub ReportFolder_TextChanged(sender As Object, e As EventArgs) Handles ReportFolder.TextChanged
-        ReportFolder.SelectAll()
+        ' Text set while the box has no focus (the 設定 button) is selected; typed text is not.
+        If Not ReportFolder.Focused Then ReportFolder.SelectAll()
         ' Clearing the results folder also unticks the date-stamped subfolder option.
         If ReportFolder.Text.Trim() = "" Then
             CheckBox1.Checked = False

@@ -13,6 +13,11 @@ Public Class Form1
     ''' </summary>
     Public MT4Folder1, MT4Folder2, MT4Folder3 As String
 
+    ''' <summary>
+    ''' The .set file that lbx3_Click loaded into dgv1, where Button5 saves it back.
+    ''' </summary>
+    Private GridFile As String
+
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         MT4Folder1 = Main.MT4Folder1
@@ -87,7 +92,7 @@ Public Class Form1
         Try
             lbx2.Items.Clear()
             s = Sr.ReadLine()
-            Do Until s = Nothing
+            Do Until s Is Nothing
                 If s.Trim <> "" Then
                     If s.Contains(",") = True Then
                         arrStr = s.Split(","c)
@@ -234,18 +239,22 @@ Public Class Form1
         End If
 
         strFilePath = lbx3.SelectedItem.ToString.Trim
+        GridFile = strFilePath
         Dim Sr1 As StreamReader
         Sr1 = New StreamReader(strFolder + strFilePath, Encoding.Default)
         Dim s As String
 
         Try
             s = Sr1.ReadLine()
-            ' In VB, s = Nothing is also True for an empty string, so reading stops at end of file
-            ' or at the first blank line. Lines of only spaces are skipped by the Trim check. Each
+            ' Reading stops at end of file. A blank line between parameters is skipped, while one
+            ' within a parameter's lines (s = Nothing is also True for "") ends the reading. Each
             ' parameter takes up to five lines: name=value, then name,F=, name,1=, name,2= and
             ' name,3= for the flag, start, step and end.
-            Do Until s = Nothing
-                If s.Trim <> "" Then
+            Do Until s Is Nothing
+                If s.Trim = "" Then
+                    s = Sr1.ReadLine()
+                    Continue Do
+                Else
                     dgv1.Rows.Add()
                     intRow = dgv1.Rows.Count - 1
                     strSObject = s.Split(CType("=", Char()))
@@ -600,7 +609,7 @@ Public Class Form1
         Else
             strPath = MT4Folder3 + "\"
         End If
-        strFile = lbx3.SelectedItem.ToString.Trim
+        strFile = GridFile
 
 
         ' The file is rewritten from the grid. An exception in the loop leaves only the lines

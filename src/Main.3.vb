@@ -169,8 +169,8 @@ Partial Public Class Main
             CheckDateTo(0) = CheckDateTo(0) & "." & CloseDate1.Value.ToString("dd")
             If CheckDate1.Checked = True Then '期間１実行する
                 CheckDateArray(0) = True
-                ' MyFinish counts checked periods, not their positions. Pass n below reads slot n,
-                ' so the passes cover slots 0 to MyFinish-1.
+                ' MyFinish is the position of the last checked period. Pass n below reads slot n,
+                ' so the passes cover slots 0 to MyFinish-1 and skip the unchecked ones.
                 MyFinish = 1 '最大期間取得
                 ' The dates are fixed-width, zero-padded yyyy.MM.dd strings, so plain string
                 ' comparison orders them like dates, e.g. "2019.03.05" < "2019.12.01".
@@ -191,7 +191,7 @@ Partial Public Class Main
 
             If CheckDate2.Checked = True Then '期間２実行する
                 CheckDateArray(1) = True
-                MyFinish = MyFinish + 1 '最大期間取得
+                MyFinish = 2 '最大期間取得
                 If CheckDateFrom(1) > CheckDateTo(1) Then
                     MessageBox.Show("期間２の日付が正しくありません。", "通知")
                     Exit Sub
@@ -209,7 +209,7 @@ Partial Public Class Main
             CheckDateTo(2) = CheckDateTo(2) & "." & CloseDate3.Value.ToString("dd")
             If CheckDate3.Checked = True Then '期間３実行する
                 CheckDateArray(2) = True
-                MyFinish = MyFinish + 1 '最大期間取得
+                MyFinish = 3 '最大期間取得
                 If CheckDateFrom(2) > CheckDateTo(2) Then
                     MessageBox.Show("期間３の日付が正しくありません。", "通知")
                     Exit Sub
@@ -228,7 +228,7 @@ Partial Public Class Main
             If CheckDate4.Checked = True Then '期間４実行する
 
                 CheckDateArray(3) = True
-                MyFinish = MyFinish + 1 '最大期間取得
+                MyFinish = 4 '最大期間取得
                 If CheckDateFrom(3) > CheckDateTo(3) Then
                     MessageBox.Show("期間４の日付が正しくありません。", "通知")
                     Exit Sub
@@ -247,7 +247,7 @@ Partial Public Class Main
             If CheckDate5.Checked = True Then '期間５実行する
 
                 CheckDateArray(4) = True
-                MyFinish = MyFinish + 1 '最大期間取得
+                MyFinish = 5 '最大期間取得
                 If CheckDateFrom(4) > CheckDateTo(4) Then
                     MessageBox.Show("期間５の日付が正しくありません。", "通知")
                     Exit Sub
@@ -375,6 +375,7 @@ Partial Public Class Main
                     End If
 
                     For n As Integer = 0 To num - 1
+                        If CheckOptim2.Checked = False And MyFinish > 0 And CheckDateArray(n) = False Then Continue For
                         If CheckOptim2.Checked = True Then  '最適化がある時
                             ' All grid rows are logged once for each pass, before any of them
                             ' runs.
@@ -562,7 +563,7 @@ Partial Public Class Main
                                     TmpItemArray(9) = "tester\files\" & ParaFileName
                                     TmpItemArray(10) = "true"
                                     TmpItemArray(11) = "true"
-                                    TmpItemArray(12) = TargetArray(jt).Trim
+                                    If SymbolPair2.Visible = False Then TmpItemArray(12) = TargetArray(jt).Trim
                                     TestMT4Class = MakeOptionFile(TmpItemArray)
                                 Else
                                     '作成する設定ファイルの項目を配列に設定する

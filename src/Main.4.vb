@@ -233,6 +233,7 @@ Partial Public Class Main
         Catch Ex
             ' Errorの場合はメッセージ表示
             MessageBox.Show("画面設定ファイル読み込み中にエラーが発生しました。" & Ex.Message, "通知")
+            sr.Close()
             Exit Sub
         End Try
 
@@ -295,9 +296,8 @@ Partial Public Class Main
 
             ' 通貨ペア設定
             tmp = sr.ReadLine()
-            ' VB's = treats Nothing and "" as equal, so the loop stops at the first empty line as
-            ' well as at end of file; pairs listed after a blank line are not loaded.
-            Do Until tmp = Nothing
+            ' Is Nothing stops only at end of file; blank lines are skipped below.
+            Do Until tmp Is Nothing
                 ' 読み込んだ1行をコンマで分割する
                 If tmp.Trim() <> "" Then
                     SymbolPair.Rows.Add()
@@ -563,7 +563,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Rewrites a parameter file in place. Each line whose key matches a column name of dr gets
     ''' that column's value, and every other line is copied unchanged. Returns -1 when the file does
-    ''' not exist.
+    ''' not exist or cannot be rewritten.
     ''' </summary>
     Private Function UpdateOptionFile(ByVal dr As DataRow, ByVal SetFileName As String) As Integer
         Dim i As Integer
@@ -597,15 +597,14 @@ Partial Public Class Main
 
         ' 設定ファイル上書き
         sr = New StreamReader(SetFileName, System.Text.Encoding.Default)
-        sw = New StreamWriter(WorkFileName)
+        sw = New StreamWriter(WorkFileName, False, System.Text.Encoding.Default)
 
         Try
             tmp = sr.ReadLine()
 
-            ' Comparing with Nothing also matches "", so reading stops at the first empty line as
-            ' well as at end of file, and nothing after that line reaches the work file that
-            ' replaces the original.
-            Do Until tmp = Nothing
+            ' Is Nothing stops only at end of file, so every line reaches the work file that
+            ' replaces the original; an empty line has no "=" and is copied as it is.
+            Do Until tmp Is Nothing
 
                 If Not tmp.Contains("=") Then
                     sw.WriteLine(tmp)
@@ -635,6 +634,7 @@ Partial Public Class Main
             MessageBox.Show("最適化設定ファイル保存中にエラーが発生しました。" & Ex.Message, "通知")
             sr.Close()
             sw.Close()
+            RetCode = -1
             Return (RetCode)
         End Try
         ' Both streams must be closed before the copy, because the writer holds Work.set open and
@@ -648,6 +648,7 @@ Partial Public Class Main
         Catch Ex
             ' Errorの場合はメッセージ表示
             MessageBox.Show("最適化設定ファイル保存中にエラーが発生しました。" & Ex.Message, "通知")
+            RetCode = -1
             Return (RetCode)
         End Try
         Return (RetCode)

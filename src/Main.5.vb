@@ -311,7 +311,7 @@ Partial Public Class Main
                 If IsNumeric(wStr) = False Then
                     wStr = "0"
                 End If
-                Addition = Addition & wStr
+                Addition = Addition & CDbl(wStr).ToString(System.Globalization.CultureInfo.InvariantCulture)
             End If
         Next
 

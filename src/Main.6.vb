@@ -108,7 +108,7 @@ Partial Public Class Main
                 KeyID = S1(ii).Substring(4)
                 If IsNumeric(KeyID) = False Then KeyID = "0"
 
-                SS = SS & KeyID
+                SS = SS & CDbl(KeyID).ToString(System.Globalization.CultureInfo.InvariantCulture)
             End If
         Next ii
 

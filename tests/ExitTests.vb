@@ -36,7 +36,7 @@ Public Class ExitTests
         m.Endbtn.PerformClick()
 
         Assert.IsTrue(File.Exists("MT4BackTestTool.ini"))
-        Assert.That(File.ReadAllText("Symbol.ini"), [Is].EqualTo("EURUSD" & vbLf & "USDJPY,20" & vbLf))
+        Assert.That(File.ReadAllText("Symbol.ini"), [Is].EqualTo("EURUSD" & vbLf & vbLf & "USDJPY,20" & vbLf))
     End Sub
 
 End Class

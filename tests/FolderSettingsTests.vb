@@ -16,13 +16,18 @@ Public Class FolderSettingsTests
                     d.MT4Option.Text = "/skipupdate"
                     d.ReportFolder.Text = ""
                     tickedAfterClearing = d.CheckBox1.Checked
+                    ' Typed key by key: each key replaces the selection at the caret.
+                    d.ReportFolder.Focus()
+                    For Each key As Char In "/tmp/res"
+                        d.ReportFolder.SelectedText = key
+                    Next
                     d.OK_Button.PerformClick()
                 End Sub),
             Answer())
 
         Assert.That(shown, [Is].EqualTo({StubFolder, DataFolder, TesterFolder, ResultsFolder, "/portable", True}))
         Assert.IsFalse(tickedAfterClearing)
-        Assert.That({m.MT4Folder.Text, m.MT4TesterFolder.Text, m.MT4Option.Text, m.ReportFolder.Text}, [Is].EqualTo({"/opt/mt4", TesterFolder, "/skipupdate", ""}))
+        Assert.That({m.MT4Folder.Text, m.MT4TesterFolder.Text, m.MT4Option.Text, m.ReportFolder.Text}, [Is].EqualTo({"/opt/mt4", TesterFolder, "/skipupdate", "/tmp/res"}))
         Assert.IsFalse(m.CheckBox1.Checked)
         Assert.That(Messages.Single, Does.StartWith("設定を変更した場合は"))
     End Sub

@@ -5,7 +5,7 @@ Imports WindowsApplication
 Public Class Form1Tests
     Inherits ProgramTest
 
-    Private ReadOnly SetLines As String() = {"Lots=0.2", "Lots,F=1", "Lots,1=0.1", "Lots,2=0.1", "Lots,3=1", "Comment=hello",
+    Private ReadOnly SetLines As String() = {"Lots=0.2", "Lots,F=1", "Lots,1=0.1", "Lots,2=0.1", "Lots,3=1", "", "Comment=hello",
         "Magic=123", "Magic,F=0", "Magic,1=1", "Magic,2=1", "Magic,3=10"}
 
     ' Opens the editor from the main window's menu, with Sample.set, Sample_EURUSD.set and
@@ -66,6 +66,11 @@ Public Class Form1Tests
             "Lots,2=0.1", "Lots,3=1", "Comment=hello", "Magic=123", "Magic,F=1", "Magic,1=1", "Magic,2=1", "Magic,3=10"}))
         Choose(f.lbx3, "Sample_EURUSD.set")
         Assert.That(Grid(f), [Is].EqualTo({"True|Lots|0.5|0.1|0.1|1", "|Comment|hello|-----|-----|-----", "True|Magic|123|1|1|10"}))
+
+        ' The selection moved by the keyboard, with no click: saving still writes the file in the grid.
+        f.lbx3.SelectedIndex = f.lbx3.Items.IndexOf("Sample.set")
+        f.Button5.PerformClick()
+        Assert.That(File.ReadAllLines(Path.Combine(TesterFolder, "Sample.set")), [Is].EqualTo({"Lots=0.1"}))
     End Sub
 
     <Test>

@@ -30,7 +30,8 @@ Public MustInherit Class ProgramTest
         Directory.CreateDirectory(ResultsFolder)
         File.WriteAllText(Path.Combine(DataFolder, "MQL4", "Experts", "Sample.ex4"), "")
         File.WriteAllText(Path.Combine(DataFolder, "MQL4", "Experts", "Sub", "Other.ex4"), "")
-        File.WriteAllText(Path.Combine(Root, "Symbol.ini"), "EURUSD" & vbLf & "USDJPY,20" & vbLf)
+        ' A blank line between the pairs, as a hand-edited Symbol.ini may have.
+        File.WriteAllText(Path.Combine(Root, "Symbol.ini"), "EURUSD" & vbLf & vbLf & "USDJPY,20" & vbLf)
         Directory.SetCurrentDirectory(Root)
         Messages.Clear()
     End Sub

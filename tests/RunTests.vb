@@ -48,6 +48,19 @@ Public Class RunTests
     End Sub
 
     <Test>
+    Public Sub APeriodTickedInTheIniRunsWithItsOwnDates()
+        Dim settings = Ini()
+        settings(1) = "0000100"
+        settings(9) = "1"
+        settings(10) = New Date(2019, 5, 6).ToShortDateString
+        Dim m = Prepared(settings)
+        Run(Sub() m.StartBtn.PerformClick(), Answer(), Answer())
+
+        Assert.That(Lines(Path.Combine(TesterFolder, "MT4BackTest.txt")), Has.Member("TestDateEnable=true").And.Member("TestFromDate=2019.05.06"))
+        Assert.That(Lines(Directory.GetDirectories(ResultsFolder).Single & ".log"), [Is].EqualTo({"Sample.ex4", "  EURUSD", "    H1", "      期間その3"}))
+    End Sub
+
+    <Test>
     Public Sub AnOptimisationRunWithoutTheSubfolderOptionReportsIntoTheResultsFolder()
         Dim settings = Ini()
         settings(1) = "0000100"
