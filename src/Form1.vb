@@ -414,7 +414,7 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         Dim n As Integer = 1
-        Dim strFolder As String
+        Dim strBaseName As String
         Dim strFileBefore, strFileAfter As String
         Dim strPath As String
 
@@ -429,11 +429,11 @@ Public Class Form1
                 Else
                     strPath = MT4Folder3 + "\"
                 End If
-                strFolder = System.IO.Path.GetFileNameWithoutExtension(lbx3.SelectedItem.ToString.Trim)
+                strBaseName = System.IO.Path.GetFileNameWithoutExtension(lbx3.SelectedItem.ToString.Trim)
                 ' Finds the lowest free n. With Foo.set and Foo_1.set present, copying Foo.set
                 ' makes Foo_2.set, and copying Foo_1.set makes Foo_1_1.set. The loop ends only
                 ' through Exit Do.
-                If Not System.IO.File.Exists(strPath + strFolder + "_" + n.ToString + ".set") Then
+                If Not System.IO.File.Exists(strPath + strBaseName + "_" + n.ToString + ".set") Then
                     Exit Do
                 End If
                 n = n + 1
@@ -444,8 +444,8 @@ Public Class Form1
         End Try
 
         Try
-            strFileBefore = strPath + strFolder + ".set"
-            strFileAfter = strPath + strFolder + "_" + n.ToString + ".set"
+            strFileBefore = strPath + strBaseName + ".set"
+            strFileAfter = strPath + strBaseName + "_" + n.ToString + ".set"
             ' File.Copy does not overwrite. If the target appears after the check, it throws and
             ' nothing is added to the list.
             System.IO.File.Copy(strFileBefore, strFileAfter)
@@ -454,7 +454,7 @@ Public Class Form1
             Exit Sub
         End Try
 
-        lbx3.Items.Add(strFolder + "_" + n.ToString + ".set")
+        lbx3.Items.Add(strBaseName + "_" + n.ToString + ".set")
 
     End Sub
 
@@ -486,7 +486,7 @@ Public Class Form1
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
         Dim n As Integer = 1
-        Dim strFolder As String
+        Dim strBaseName As String
         Dim strPath As String
 
         If lbx3.SelectedIndex < 0 Then
@@ -498,7 +498,7 @@ Public Class Form1
         Else
             strPath = MT4Folder3 + "\"
         End If
-        strFolder = System.IO.Path.GetFileNameWithoutExtension(lbx3.SelectedItem.ToString.Trim)
+        strBaseName = System.IO.Path.GetFileNameWithoutExtension(lbx3.SelectedItem.ToString.Trim)
         If System.IO.File.Exists(strPath + TextBox1.Text.Trim + ".set") Then
             MessageBox.Show("同じ名前のファイルが存在します。", "通知")
             Exit Sub
@@ -507,7 +507,7 @@ Public Class Form1
         Try
             ' RenameFile takes a bare name, not a path. A name containing a path is refused and
             ' goes to the catch.
-            My.Computer.FileSystem.RenameFile(strPath + strFolder + ".set", TextBox1.Text.Trim + ".set")
+            My.Computer.FileSystem.RenameFile(strPath + strBaseName + ".set", TextBox1.Text.Trim + ".set")
         Catch ex As Exception
             MessageBox.Show("パラメータファイルリネーム中にエラーが発生しました。" + ex.Message, "通知")
             ' On failure the rename panel stays open, so the name can be corrected or cancelled.
@@ -515,7 +515,7 @@ Public Class Form1
         End Try
 
         lbx3.Items.Add(TextBox1.Text.Trim + ".set")
-        lbx3.Items.Remove(strFolder + ".set")
+        lbx3.Items.Remove(strBaseName + ".set")
 
         TextBox1.Visible = False
         Label5.Visible = False

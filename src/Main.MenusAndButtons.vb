@@ -455,8 +455,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub CancelBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelBtn.Click
-        ' This only clears the flag. Work in progress must check inProcces to stop.
-        inProcces = False
+        ' This only clears the flag. Work in progress must check inProcess to stop.
+        inProcess = False
     End Sub
 
     Private Sub CheckDate1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckDate1.CheckedChanged

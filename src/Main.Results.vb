@@ -21,7 +21,7 @@ Partial Public Class Main
             wStr = cbo32.Text & cbo33.Text & txt31.Text
             ' Each filter code is the field index in two digits, the operator index in two digits,
             ' and then the raw value text. For example, field 2, operator 1 and value 1.5 give
-            ' "02011.5". SortResultOptArrey reads fixed offsets 0, 2 and 4, so each combo must
+            ' "02011.5". SortResultOptArray reads fixed offsets 0, 2 and 4, so each combo must
             ' hold fewer than 100 items.
             S(0) = cbo32.SelectedIndex.ToString("00") & cbo33.SelectedIndex.ToString("00") & txt31.Text
 
@@ -110,7 +110,7 @@ Partial Public Class Main
             cbo31.SelectedIndex = 0
         End If
         ' The row number is one past the current grid row count. The readable texts come first,
-        ' followed by the ten codes that SortResultOptArrey decodes.
+        ' followed by the ten codes that SortResultOptArray decodes.
         DGTable.Rows.Add(RowCount + 1, "期間" & (cbo31.SelectedIndex + 1).ToString, Opt, wStr, wStr1, Term, _
                 S(0), S(1), S(2), S(3), S(4), S(5), S(6), S(7), S(8), S(9))
     End Sub
@@ -236,10 +236,10 @@ Partial Public Class Main
     ''' S2(2) are read. An empty string compares equal to Nothing in Visual Basic, so empty codes
     ''' are skipped just like missing ones.
     ''' </summary>
-    Private Function SortResultOptArrey(ByVal dt As DataTable, ByVal S1() As String, ByVal S2() As String) As DataTable
+    Private Function SortResultOptArray(ByVal dt As DataTable, ByVal S1() As String, ByVal S2() As String) As DataTable
         Dim dv As New DataView(dt)
-        Dim ShitaChari As String = ""
-        Dim Addition As String = ""
+        Dim SortText As String = ""
+        Dim FilterText As String = ""
         Dim wStr As String
         Dim targetTable As DataTable
         Dim I As Integer
@@ -251,40 +251,40 @@ Partial Public Class Main
                 wStr = CInt(S1(I).Substring(0, 2))
                 Select Case wStr
                     Case 0
-                        If Addition = "" Then
-                            Addition = Addition & "損益"
+                        If FilterText = "" Then
+                            FilterText = FilterText & "損益"
                         Else
-                            Addition = Addition & " AND " & "損益"
+                            FilterText = FilterText & " AND " & "損益"
                         End If
                     Case 1
-                        If Addition = "" Then
-                            Addition = Addition & "取引回数"
+                        If FilterText = "" Then
+                            FilterText = FilterText & "取引回数"
                         Else
-                            Addition = Addition & " AND " & "取引回数"
+                            FilterText = FilterText & " AND " & "取引回数"
                         End If
                     Case 2
-                        If Addition = "" Then
-                            Addition = Addition & "ＰＦ"
+                        If FilterText = "" Then
+                            FilterText = FilterText & "ＰＦ"
                         Else
-                            Addition = Addition & " AND " & "ＰＦ"
+                            FilterText = FilterText & " AND " & "ＰＦ"
                         End If
                     Case 3
-                        If Addition = "" Then
-                            Addition = Addition & "期待利得"
+                        If FilterText = "" Then
+                            FilterText = FilterText & "期待利得"
                         Else
-                            Addition = Addition & " AND " & "期待利得"
+                            FilterText = FilterText & " AND " & "期待利得"
                         End If
                     Case 4
-                        If Addition = "" Then
-                            Addition = Addition & "ＤＤ"
+                        If FilterText = "" Then
+                            FilterText = FilterText & "ＤＤ"
                         Else
-                            Addition = Addition & " AND " & "ＤＤ"
+                            FilterText = FilterText & " AND " & "ＤＤ"
                         End If
                     Case 5
-                        If Addition = "" Then
-                            Addition = Addition & "ＤＤ％"
+                        If FilterText = "" Then
+                            FilterText = FilterText & "ＤＤ％"
                         Else
-                            Addition = Addition & " AND " & "ＤＤ％"
+                            FilterText = FilterText & " AND " & "ＤＤ％"
                         End If
                 End Select
 
@@ -293,17 +293,17 @@ Partial Public Class Main
                 wStr = CInt(S1(I).Substring(2, 2))
                 Select Case wStr
                     Case 0
-                        Addition = Addition & ">"
+                        FilterText = FilterText & ">"
                     Case 1
-                        Addition = Addition & ">="
+                        FilterText = FilterText & ">="
                     Case 2
-                        Addition = Addition & "<"
+                        FilterText = FilterText & "<"
                     Case 3
-                        Addition = Addition & "<="
+                        FilterText = FilterText & "<="
                     Case 4
-                        Addition = Addition & "="
+                        FilterText = FilterText & "="
                     Case 5
-                        Addition = Addition & "<>"
+                        FilterText = FilterText & "<>"
                 End Select
 
                 wStr = S1(I).Substring(4)
@@ -311,7 +311,7 @@ Partial Public Class Main
                 If IsNumeric(wStr) = False Then
                     wStr = "0"
                 End If
-                Addition = Addition & CDbl(wStr).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                FilterText = FilterText & CDbl(wStr).ToString(System.Globalization.CultureInfo.InvariantCulture)
             End If
         Next
 
@@ -320,40 +320,40 @@ Partial Public Class Main
                 wStr = CInt(S2(I).Substring(0, 2))
                 Select Case wStr
                     Case 0
-                        If ShitaChari = "" Then
-                            ShitaChari = ShitaChari & "損益"
+                        If SortText = "" Then
+                            SortText = SortText & "損益"
                         Else
-                            ShitaChari = ShitaChari & "," & "損益"
+                            SortText = SortText & "," & "損益"
                         End If
                     Case 1
-                        If ShitaChari = "" Then
-                            ShitaChari = ShitaChari & "取引回数"
+                        If SortText = "" Then
+                            SortText = SortText & "取引回数"
                         Else
-                            ShitaChari = ShitaChari & "," & "取引回数"
+                            SortText = SortText & "," & "取引回数"
                         End If
                     Case 2
-                        If ShitaChari = "" Then
-                            ShitaChari = ShitaChari & "ＰＦ"
+                        If SortText = "" Then
+                            SortText = SortText & "ＰＦ"
                         Else
-                            ShitaChari = ShitaChari & "," & "ＰＦ"
+                            SortText = SortText & "," & "ＰＦ"
                         End If
                     Case 3
-                        If ShitaChari = "" Then
-                            ShitaChari = ShitaChari & "期待利得"
+                        If SortText = "" Then
+                            SortText = SortText & "期待利得"
                         Else
-                            ShitaChari = ShitaChari & "," & "期待利得"
+                            SortText = SortText & "," & "期待利得"
                         End If
                     Case 4
-                        If ShitaChari = "" Then
-                            ShitaChari = ShitaChari & "ＤＤ"
+                        If SortText = "" Then
+                            SortText = SortText & "ＤＤ"
                         Else
-                            ShitaChari = ShitaChari & "," & "ＤＤ"
+                            SortText = SortText & "," & "ＤＤ"
                         End If
                     Case 5
-                        If ShitaChari = "" Then
-                            ShitaChari = ShitaChari & "ＤＤ％"
+                        If SortText = "" Then
+                            SortText = SortText & "ＤＤ％"
                         Else
-                            ShitaChari = ShitaChari & "," & "ＤＤ％"
+                            SortText = SortText & "," & "ＤＤ％"
                         End If
                 End Select
 
@@ -362,9 +362,9 @@ Partial Public Class Main
                 wStr = CInt(S2(I).Substring(2, 2))
                 Select Case wStr
                     Case 0
-                        ShitaChari = ShitaChari & " ASC"
+                        SortText = SortText & " ASC"
                     Case 1
-                        ShitaChari = ShitaChari & " DESC"
+                        SortText = SortText & " DESC"
                 End Select
             End If
         Next
@@ -372,8 +372,8 @@ Partial Public Class Main
         ' An empty filter keeps all rows and an empty sort keeps the table order. Conditions are
         ' only ever joined with AND. An expression the DataView cannot parse throws here, and
         ' nothing in this method catches it.
-        dv.RowFilter = Addition
-        dv.Sort = ShitaChari
+        dv.RowFilter = FilterText
+        dv.Sort = SortText
 
         targetTable = dv.ToTable()
 

@@ -375,7 +375,7 @@ Partial Public Class Main
         ' The write order must match the read order in DataLoad line for line.
         Try
             ' 作業フォルダ
-            sw.WriteLine(WorkPass)
+            sw.WriteLine(WorkPath)
 
             ' 実行期間設定
             If Kikan1.Checked Then : ss = "1" : Else : ss = "0" : End If
@@ -506,7 +506,7 @@ Partial Public Class Main
         Me.Close()
     End Sub
 
-    Private Function UpdateParaFile(ByVal sourceFile As String, ByVal targeteFile As String) As Integer
+    Private Function UpdateParaFile(ByVal sourceFile As String, ByVal targetFile As String) As Integer
         Dim i As Integer
 
         i = 0

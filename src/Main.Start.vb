@@ -2,8 +2,8 @@ Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Reads the first line of MT4BackTestTool.ini in the current directory into WorkPass. If the
-    ''' file is missing, empty or unreadable, WorkPass stays "".
+    ''' Reads the first line of MT4BackTestTool.ini in the current directory into WorkPath. If the
+    ''' file is missing, empty or unreadable, WorkPath stays "".
     ''' </summary>
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim LoginForm As LoginForm1 = New LoginForm1
@@ -16,13 +16,13 @@ Partial Public Class Main
         Else
             strPath = strPath & "\" & "MT4BackTestTool.ini"
         End If
-        WorkPass = ""
+        WorkPath = ""
         If System.IO.File.Exists(strPath) = True Then
             Dim objReadLine As System.IO.StreamReader = New System.IO.StreamReader(strPath, System.Text.Encoding.Default)
             Try
                 strReadLine = objReadLine.ReadLine
                 If IsNothing(strReadLine) = False Then
-                    WorkPass = strReadLine.ToString
+                    WorkPath = strReadLine.ToString
                 End If
             Catch ex As Exception
 
@@ -235,11 +235,11 @@ Partial Public Class Main
             Exit Sub
         End If
 
-        ' Start and End are disabled and inProcces is set while TestStart runs. They are restored
+        ' Start and End are disabled and inProcess is set while TestStart runs. They are restored
         ' in the reverse order afterwards.
         lbl34.Visible = True
         CancelBtn.Visible = True
-        inProcces = True
+        inProcess = True
         Endbtn.Enabled = False
         StartBtn.Enabled = False
 
@@ -250,7 +250,7 @@ Partial Public Class Main
         StartBtn.Enabled = True
         lbl34.Visible = False
         CancelBtn.Visible = False
-        inProcces = False
+        inProcess = False
 
         If cboEnd.SelectedIndex = 0 Then
             Ans = MessageBox.Show("バックテストが終了しました。", "確認", MessageBoxButtons.OK)

@@ -262,8 +262,8 @@ Partial Public Class Main
             Exit Sub
         End Try
 
-        ' inProcces must be True to start. It is checked again after each terminal run.
-        If inProcces = False Then Exit Sub
+        ' inProcess must be True to start. It is checked again after each terminal run.
+        If inProcess = False Then Exit Sub
 
         If CheckBox1.Checked = True Then   '結果保存サブフォルダを作成する
             Try
@@ -305,7 +305,7 @@ Partial Public Class Main
             sw = New System.IO.StreamWriter(LogFileName, False, System.Text.Encoding.Default)
         End If
         Dim TestIni As New ProcessStartInfo 'テスト起動設定
-        Dim TestMT4Class As Integer
+        Dim RtnCode As Integer
 
         Dim ParaFiles As System.IO.DirectoryInfo
         Dim TestFile As System.IO.FileInfo
@@ -427,7 +427,7 @@ Partial Public Class Main
                                         ' an optimisation table as a single-test table, or the
                                         ' reverse.
                                         If SortTaisho = "O" Then
-                                            YTable = SortResultOptArrey(YTable, SortItem, ResultList)
+                                            YTable = SortResultOptArray(YTable, SortItem, ResultList)
                                         Else
                                             YTable = SortResultArray(YTable, SortItem, ResultList)
                                         End If
@@ -482,9 +482,9 @@ Partial Public Class Main
                                             ' Writes carried result q into the p-th sorted set
                                             ' file before the settings are built. Row 0 skips
                                             ' this, so it runs the set file as it stands on disk.
-                                            TestMT4Class = UpdateOptionFile(YTable.Rows(q), RefData & ParaFilelist.Items(p).ToString.Trim)
+                                            RtnCode = UpdateOptionFile(YTable.Rows(q), RefData & ParaFilelist.Items(p).ToString.Trim)
                                         Else
-                                            TestMT4Class = UpdateOptionFile(YTable.Rows(q), RefData & "\" & ParaFilelist.Items(p).ToString.Trim)
+                                            RtnCode = UpdateOptionFile(YTable.Rows(q), RefData & "\" & ParaFilelist.Items(p).ToString.Trim)
                                         End If
                                     End If
 
@@ -564,7 +564,7 @@ Partial Public Class Main
                                     TmpItemArray(10) = "true"
                                     TmpItemArray(11) = "true"
                                     If SymbolPair2.Visible = False Then TmpItemArray(12) = TargetArray(jt).Trim
-                                    TestMT4Class = MakeOptionFile(TmpItemArray)
+                                    RtnCode = MakeOptionFile(TmpItemArray)
                                 Else
                                     '作成する設定ファイルの項目を配列に設定する
                                     TmpItemArray(0) = EANameArray(i).ToString.Substring(0, EANameArray(i).ToString.Length - 4)
@@ -615,7 +615,7 @@ Partial Public Class Main
                                     If (SymbolPair2.Visible = False) AndAlso (TargetArray(jt).Trim <> "") Then
                                         TmpItemArray(12) = TargetArray(jt).Trim  'テスト通貨ペア
                                     End If
-                                    TestMT4Class = MakeOptionFile(TmpItemArray)
+                                    RtnCode = MakeOptionFile(TmpItemArray)
                                 End If
 
                                 TestIni.FileName = MT4Folder1 & "terminal.exe"  'パスを指定する
@@ -694,12 +694,12 @@ Partial Public Class Main
 
                                 System.Threading.Thread.Sleep(3000)
                                 ' This is the only point in the loops where queued UI events run,
-                                ' so inProcces can change only here and is checked just after.
+                                ' so inProcess can change only here and is checked just after.
                                 Application.DoEvents()
 
                                 ' Every exit after the log is opened closes it first, so the log
                                 ' is flushed even on stop or error.
-                                If inProcces = False Then
+                                If inProcess = False Then
                                     If LogFileName <> "" Then
                                         sw.Close()
                                     End If

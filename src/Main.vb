@@ -79,12 +79,12 @@ Partial Public Class Main
     ''' </summary>
     Public MakeSubFolder As Boolean
 
-    Public inProcces As Boolean
+    Public inProcess As Boolean
 
     ''' <summary>
     ''' This field also has no initializer and stays Nothing until some code assigns it.
     ''' </summary>
-    Public WorkPass As String
+    Public WorkPath As String
 
     Public NewUser As Boolean
 
