@@ -257,7 +257,7 @@ Public Class Form1
                 Else
                     dgv1.Rows.Add()
                     intRow = dgv1.Rows.Count - 1
-                    strSObject = s.Split(CType("=", Char()))
+                    strSObject = s.Split("="c)
                     If strSObject(0) <> "" Then
                         dgv1.Rows(intRow).Cells(1).Value = strSObject(0).ToString
                         strTmp = strSObject(0).ToString
@@ -282,7 +282,7 @@ Public Class Form1
                 If s.Trim <> "" Then
                     ' Field 0 of a "name,F=1" line is the name. A "name=value" line of the next
                     ' parameter still holds "=" in field 0, so it can never equal strTmp.
-                    strSObject = s.Split(CType(",", Char()))
+                    strSObject = s.Split(","c)
                     If strSObject(0) <> "" Then
                         If strTmp <> strSObject(0).ToString Then
                             ' This line belongs to another parameter. Continue Do returns to the
@@ -295,7 +295,7 @@ Public Class Form1
                             Continue Do
                         End If
                     End If
-                    strSObject = s.Split(CType("=", Char()))
+                    strSObject = s.Split("="c)
                     If strSObject(1) <> "" Then
                         ' A non-numeric flag throws and ends the read through the catch. Any value
                         ' other than 1 leaves the box unchecked.
@@ -310,7 +310,7 @@ Public Class Form1
                     Exit Do
                 End If
                 If s.Trim <> "" Then
-                    strSObject = s.Split(CType(",", Char()))
+                    strSObject = s.Split(","c)
                     If strSObject(0) <> "" Then
                         If strTmp <> strSObject(0).ToString Then
                             dgv1.Rows(intRow).Cells(3).Value = "-----"
@@ -319,7 +319,7 @@ Public Class Form1
                             Continue Do
                         End If
                     End If
-                    strSObject = s.Split(CType("=", Char()))
+                    strSObject = s.Split("="c)
                     If strSObject(1) <> "" Then
                         If IsNumeric(strSObject(1)) Then
                             dgv1.Rows(intRow).Cells(3).Value = CType(strSObject(1), Double)
@@ -334,7 +334,7 @@ Public Class Form1
                     Exit Do
                 End If
                 If s.Trim <> "" Then
-                    strSObject = s.Split(CType(",", Char()))
+                    strSObject = s.Split(","c)
                     If strSObject(0) <> "" Then
                         If strTmp <> strSObject(0).ToString Then
                             dgv1.Rows(intRow).Cells(4).Value = "-----"
@@ -342,7 +342,7 @@ Public Class Form1
                             Continue Do
                         End If
                     End If
-                    strSObject = s.Split(CType("=", Char()))
+                    strSObject = s.Split("="c)
                     If strSObject(1) <> "" Then
                         If IsNumeric(strSObject(1)) Then
                             dgv1.Rows(intRow).Cells(4).Value = CType(strSObject(1), Double)
@@ -357,14 +357,14 @@ Public Class Form1
                     Exit Do
                 End If
                 If s.Trim <> "" Then
-                    strSObject = s.Split(CType(",", Char()))
+                    strSObject = s.Split(","c)
                     If strSObject(0) <> "" Then
                         If strTmp <> strSObject(0).ToString Then
                             dgv1.Rows(intRow).Cells(5).Value = "-----"
                             Continue Do
                         End If
                     End If
-                    strSObject = s.Split(CType("=", Char()))
+                    strSObject = s.Split("="c)
                     If strSObject(1) <> "" Then
                         If IsNumeric(strSObject(1)) Then
                             dgv1.Rows(intRow).Cells(5).Value = CType(strSObject(1), Double)

@@ -261,7 +261,6 @@ Partial Public Class Main
     End Function
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
-        Dim myprocess As Process
         Dim mystartinfo As ProcessStartInfo
         Try
             mystartinfo = New ProcessStartInfo
@@ -272,7 +271,7 @@ Partial Public Class Main
             mystartinfo.UseShellExecute = False
             mystartinfo.CreateNoWindow = True
 
-            myprocess = Process.Start(mystartinfo)
+            Process.Start(mystartinfo)
         Catch ex As Exception
             MessageBox.Show("ＭＴ４起動中にエラーが発生しました。" & ex.Message, "通知")
         End Try

@@ -507,10 +507,7 @@ Partial Public Class Main
     End Sub
 
     Private Function UpdateParaFile(ByVal sourceFile As String, ByVal targetFile As String) As Integer
-        Dim i As Integer
-
-        i = 0
-        Return (i)
+        Return 0
     End Function
 
     ''' <summary>

@@ -22,7 +22,7 @@ Partial Public Class Main
             Try
                 strReadLine = objReadLine.ReadLine
                 If IsNothing(strReadLine) = False Then
-                    WorkPath = strReadLine.ToString
+                    WorkPath = strReadLine
                 End If
             Catch ex As Exception
 
@@ -91,7 +91,6 @@ Partial Public Class Main
         Dim sym As Object
         Dim val As Object
         Dim EaFilelist As String
-        Dim ParaFolder As String
         Dim i, j, k As Integer
 
         Try
@@ -152,8 +151,6 @@ Partial Public Class Main
         End Try
 
 
-        ParaFolder = MT4Folder3
-
         Try
             strMes = ""
             ' Every EA and symbol pair must have a parameter file. The first pair without one
@@ -169,8 +166,8 @@ Partial Public Class Main
                     Call ParaFilelist.Items.Clear()
                     ' The symbol-specific name is tried first. For EA "Foo.ex4" and symbol
                     ' "EURUSD", the pattern is "Foo_EURUSD*.set". Only the file-name part of
-                    ' ParaFolder & EaFilelist affects the pattern.
-                    For Each file2 In dir.GetFiles(System.IO.Path.GetFileNameWithoutExtension(ParaFolder & EaFilelist) & "_" & SymList(j).Trim & "*.set")
+                    ' MT4Folder3 & EaFilelist affects the pattern.
+                    For Each file2 In dir.GetFiles(System.IO.Path.GetFileNameWithoutExtension(MT4Folder3 & EaFilelist) & "_" & SymList(j).Trim & "*.set")
                         ParaFilelist.Items.Add(System.IO.Path.GetFileName(file2.Name))
                         strMes = strMes & System.IO.Path.GetFileName(file2.Name) & vbCrLf
                         ' Without optimisation, only the first matching file is taken. With it,
@@ -188,7 +185,7 @@ Partial Public Class Main
                     ' If no symbol-specific file exists, this falls back to any "Foo*.set" for the
                     ' EA.
                     If ParaFilelist.Items.Count = 0 Then
-                        For Each file2 In dir.GetFiles(System.IO.Path.GetFileNameWithoutExtension(ParaFolder & EaFilelist) & "*.set")
+                        For Each file2 In dir.GetFiles(System.IO.Path.GetFileNameWithoutExtension(MT4Folder3 & EaFilelist) & "*.set")
                             ParaFilelist.Items.Add(System.IO.Path.GetFileName(file2.Name))
                             strMes = strMes & System.IO.Path.GetFileName(file2.Name) & vbCrLf
                             If CheckOptim2.Checked = False Then
@@ -230,8 +227,7 @@ Partial Public Class Main
 
         strMes = "バックテストを開始します。"
         Ans = MessageBox.Show(strMes, "確認", MessageBoxButtons.OKCancel)
-        ' 2 is DialogResult.Cancel.
-        If Ans = 2 Then
+        If Ans = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -275,7 +271,7 @@ Partial Public Class Main
             p.Arguments = "-s -f"
             p.UseShellExecute = False
             p.CreateNoWindow = True
-            Dim c As System.Diagnostics.Process = System.Diagnostics.Process.Start(p)
+            System.Diagnostics.Process.Start(p)
         ElseIf cboEnd.SelectedIndex = 2 Then
             ' With force False, applications are asked rather than forced. With the last argument
             ' False, wake events stay enabled.

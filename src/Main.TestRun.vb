@@ -276,7 +276,7 @@ Partial Public Class Main
                 ReportList(2) = DateTemp.Day.ToString("00")
                 ReportList(3) = "_"
                 ReportList(4) = DateTemp.Hour.ToString("00")
-                ReportList(5) = DateTemp.Minute.ToString("00").ToString
+                ReportList(5) = DateTemp.Minute.ToString("00")
                 ReportList(6) = DateTemp.Second.ToString("00")
                 FolderName = String.Concat(ReportList)
                 ' The folder is created only when both CheckBox1 and MakeSubFolder are set. The
@@ -309,8 +309,6 @@ Partial Public Class Main
 
         Dim ParaFiles As System.IO.DirectoryInfo
         Dim TestFile As System.IO.FileInfo
-        Dim RefData As String
-        RefData = MT4Folder3
         Dim num As Integer '期間数
         Dim SortTarget As String   '条件の比較基準項目名
         Dim SortTaisho As String = ""
@@ -343,12 +341,12 @@ Partial Public Class Main
                 ParaFilelist.Items.Clear()
                 ' Looks first for set files named after the EA and pair, e.g. "Foo.ex4" with
                 ' EURUSD gives "Foo_EURUSD*.set". If there are none, any "Foo*.set" is used.
-                For Each TestFile In ParaFiles.GetFiles(Path.GetFileNameWithoutExtension(RefData & EAName) _
+                For Each TestFile In ParaFiles.GetFiles(Path.GetFileNameWithoutExtension(MT4Folder3 & EAName) _
                     & "_" & PairArray(jt).Trim & "*.set")
                     ParaFilelist.Items.Add(Path.GetFileName(TestFile.Name))
                 Next
                 If ParaFilelist.Items.Count = 0 Then
-                    For Each TestFile In ParaFiles.GetFiles(Path.GetFileNameWithoutExtension(RefData & EAName) _
+                    For Each TestFile In ParaFiles.GetFiles(Path.GetFileNameWithoutExtension(MT4Folder3 & EAName) _
                         & "*.set")
                         ParaFilelist.Items.Add(Path.GetFileName(TestFile.Name))
                     Next
@@ -478,13 +476,13 @@ Partial Public Class Main
 
                                     If p > 0 Then  'でコピーする 最初の行はやる必要なし(該当行が直前の対象期間のすべてに反映不要)
                                         'MT4にテストさせるとき用の結果を返す
-                                        If RefData.EndsWith("\") Then
+                                        If MT4Folder3.EndsWith("\") Then
                                             ' Writes carried result q into the p-th sorted set
                                             ' file before the settings are built. Row 0 skips
                                             ' this, so it runs the set file as it stands on disk.
-                                            RtnCode = UpdateOptionFile(YTable.Rows(q), RefData & ParaFilelist.Items(p).ToString.Trim)
+                                            RtnCode = UpdateOptionFile(YTable.Rows(q), MT4Folder3 & ParaFilelist.Items(p).ToString.Trim)
                                         Else
-                                            RtnCode = UpdateOptionFile(YTable.Rows(q), RefData & "\" & ParaFilelist.Items(p).ToString.Trim)
+                                            RtnCode = UpdateOptionFile(YTable.Rows(q), MT4Folder3 & "\" & ParaFilelist.Items(p).ToString.Trim)
                                         End If
                                     End If
 
