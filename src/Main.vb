@@ -14,10 +14,6 @@ Partial Public Class Main
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents KikanGBox As System.Windows.Forms.GroupBox
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    ''' <summary>
-    ''' Non-ASCII identifiers are valid in Visual Basic. Any reference to these menu items must
-    ''' spell the name exactly as declared, including the full-width characters.
-    ''' </summary>
     Friend WithEvents ファイルFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 設定OToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
@@ -63,35 +59,19 @@ Partial Public Class Main
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Button5 As System.Windows.Forms.Button
 
-    ''' <summary>
-    ''' These public path fields have no initializer, so each starts as Nothing rather than an empty
-    ''' string until some code assigns it. Path methods such as Path.Combine throw on Nothing, so a
-    ''' value must be set before these fields are used to build a path.
-    ''' </summary>
     Public MT4Folder1 As String
     Public MT4Folder2 As String
     Public MT4Folder3 As String
     Public MT4Folder4 As String
 
-    ''' <summary>
-    ''' Boolean fields start as False until assigned. Being public, they can be changed by any code
-    ''' holding the form, so their value at any moment depends on every writer.
-    ''' </summary>
     Public MakeSubFolder As Boolean
 
     Public inProcess As Boolean
 
-    ''' <summary>
-    ''' This field also has no initializer and stays Nothing until some code assigns it.
-    ''' </summary>
     Public WorkPath As String
 
     Public NewUser As Boolean
 
-    ''' <summary>
-    ''' InitializeComponent must run before any control field is read. Until then every WithEvents
-    ''' field below is Nothing, and touching one throws a NullReferenceException.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -99,18 +79,11 @@ Partial Public Class Main
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Finally block makes the base form's Dispose run even when disposing the container
-        ' throws. Without it, the window handle and the child controls could be left unreleased.
         Try
-            ' Managed components are released only on an explicit Dispose. From the finalizer
-            ' (disposing is False) they may already have been finalized. The field stays Nothing
-            ' when no container-held component was created, which is why it is checked before use.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' Passing disposing through lets the base class make the same managed or unmanaged
-            ' choice for its own resources.
             MyBase.Dispose(disposing)
         End Try
     End Sub
