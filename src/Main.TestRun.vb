@@ -23,8 +23,6 @@ Partial Public Class Main
         Dim ReportList() As String    '結果保存用サブフォルダ名称リスト配列
         Dim ResultList(3) As String    'パラメータファイル順位付保存順格納用配列
         Dim DateTemp As New DateTime
-        '結果ファイル出力用配列
-        Dim RTable(6, 10000) As String
         Dim ITable As New DataTable   '集計用一時テーブル
         Dim JTable As New DataTable  '結果テーブル
         Dim ZTable As New DataTable

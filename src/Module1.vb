@@ -7,12 +7,10 @@ Module Module1
     Sub DebugWriteText(ByVal iText As String)
         Dim stw As StreamWriter
         Dim stInputPath As String
-        Dim dtmTime As DateTime
 
         ' Each call appends one line to デバッグ.txt in the current working directory, creating the
         ' file if needed.
         stInputPath = System.IO.Directory.GetCurrentDirectory()
-        dtmTime = DateTime.Now
 
         If stInputPath.EndsWith("\") = True Then
             stInputPath = stInputPath & "デバッグ.txt"
@@ -28,10 +26,8 @@ Module Module1
     Sub DebugWriteText2(ByVal iFName As String, ByVal iText As String)
         Dim stw As StreamWriter
         Dim stInputPath As String
-        Dim dtmTime As DateTime
 
         stInputPath = System.IO.Directory.GetCurrentDirectory()
-        dtmTime = DateTime.Now
 
         If stInputPath.EndsWith("\") = True Then
             stInputPath = stInputPath & iFName & ".txt"
