@@ -83,7 +83,6 @@ Partial Public Class Main
 
     Private Sub StartBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartBtn.Click
         Dim Flist As New ArrayList
-        Dim Ename As String
         Dim Kensu As Integer
         Dim strMes As String
         Dim Ans As Integer
